@@ -49,7 +49,7 @@ Public Class ctlPassword
                 ' An empty value is left as it is.
                 m_sValue = Mid(m_sValue, 1, m_sValue.Length - 1)
             End If
-        Else
+        ElseIf Not Char.IsControl(e.KeyChar) Then
             ' The mask is rebuilt at the length before this key, with the caret at its end, so the
             ' TextBox's own insertion of the key lands after the asterisks.
             txtPassword.Text = ""

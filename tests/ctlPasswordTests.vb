@@ -35,6 +35,8 @@ Public Class ctlPasswordTests
     Public Sub TypingBuildsThePasswordAndBackspaceDropsTheLastCharacter()
         Press("a"c)
         Press("b"c)
+        Press(ChrW(13))
+        Press(ChrW(27))
         Assert.Equal("*", box.Text)
         Assert.Equal(1, box.SelectionStart)
         Assert.Equal("ab", ctl.Text)
