@@ -14,7 +14,7 @@ Public Class ctlPassword
     Private Sub PlaceControls()
         ' Fills the whole control at every resize.
         txtPassword.Left = 0
-        txtPassword.top = 0
+        txtPassword.Top = 0
         txtPassword.Width = Me.Width
         txtPassword.Height = Me.Height
 
