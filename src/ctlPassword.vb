@@ -43,7 +43,7 @@ Public Class ctlPassword
     ''' </summary>
     Private Sub txtPassword_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPassword.KeyPress
         'Looking for backspace?
-        If e.KeyChar = ChrW(&H8) Then
+        If e.KeyChar = ControlChars.Back Then
             If m_sValue.Length > 0 Then
                 ' Drops the last real character; the TextBox removes its shown character itself.
                 ' An empty value is left as it is.
